@@ -1,0 +1,4 @@
+Partial Class RibbonForm1
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+End Class

@@ -1,0 +1,75 @@
+Imports DevExpress.XtraBars
+Imports System.Windows.Forms
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class RibbonForm1
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    'Windows 窗体设计器所必需的
+
+    Dim a As String
+    ''' <summary>
+    ''' In VB.NET the trailing "As Integer" types every name in this list, so all 23 fields are
+    ''' Integer. Declared with Dim at class level, they are Private to this form.
+    ''' </summary>
+    Dim fyeshu, fyeshu2, dyeshu, dyeshu2, xyeshu, xyeshu2, kyeshu, kyeshu2, ffyeshu, ffyeshu2, lyeshu, lyeshu2, tyeshu, tyeshu2, yyeshu, yyeshu2, tyyeshu, tyyeshu2, lj, touming, tongyong1, tongyong2, tongyong3 As Integer
+    Dim panduan As String
+    ''' <summary>
+    ''' shuju, urlshuju and xiaoc are all String, because the final "As String" applies to the whole
+    ''' list. Each one is Nothing until it is assigned.
+    ''' </summary>
+    Dim shuju, urlshuju, xiaoc As String
+    Sub New()
+
+        ' Integer fields already default to 0, so these lines only make the starting values
+        ' explicit. Removing them would not change behaviour, but a non-zero start must still be
+        ' set here, ahead of InitializeComponent.
+        fyeshu = 0
+        fyeshu2 = 0
+        dyeshu = 0
+        dyeshu2 = 0
+        xyeshu = 0
+        xyeshu2 = 0
+        kyeshu = 0
+        kyeshu2 = 0
+        ffyeshu = 0
+        ffyeshu2 = 0
+        lyeshu = 0
+        lyeshu2 = 0
+        tyeshu = 0
+        tyeshu2 = 0
+        yyeshu = 0
+        yyeshu2 = 0
+        tyyeshu = 0
+        tyyeshu2 = 0
+        ' lj is the only counter here that starts at 1. Everything else in the list above starts
+        ' at 0.
+        lj = 1
+        touming = 0
+        ' These three start at -11111 rather than 0, so a value that was never replaced cannot be
+        ' confused with a zero that was set later.
+        tongyong1 = -11111
+        tongyong2 = -11111
+        ' All of these values are assigned before InitializeComponent. Any WithEvents handler that
+        ' fires while the designer sets control properties therefore already sees these starting
+        ' values, not the Integer default.
+        tongyong3 = -11111
+
+        ' 此调用是 Windows 窗体设计器所必需的。
+        InitializeComponent()
+    End Sub
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' components stays Nothing when the designer created nothing that needs it, so the check
+        ' avoids a NullReferenceException. When disposing is False, which is the finalizer path,
+        ' managed components are left alone.
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        ' This call runs on both paths, so the ribbon form always releases its own resources.
+        MyBase.Dispose(disposing)
+    End Sub
+
+End Class

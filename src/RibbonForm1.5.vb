@@ -445,7 +445,7 @@ Partial Public Class RibbonForm1
         Shell("explorer.exe http://welvavex.com")
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' Each tick raises opacity by 0.1. Starting from 0, it takes 11 ticks to reach 110, at
         ' which point opacity is pinned at 1 and the timer stops.
         If touming >= 110 Then
@@ -457,7 +457,7 @@ Partial Public Class RibbonForm1
         touming = touming + 10
     End Sub
 
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         ' End terminates the whole process at once, without further form events. This fade-out is
         ' the only way the window closes, because FormClosing always cancels.
         If touming <= -10 Then

@@ -237,7 +237,7 @@ Partial Class RibbonForm1
         Me.RibbonControl.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemTextEdit1, Me.RepositoryItemTextEdit2, Me.RepositoryItemMemoEdit1, Me.RepositoryItemFontEdit1, Me.RepositoryItemMemoEdit2, Me.RepositoryItemTimeEdit1, Me.RepositoryItemMRUEdit1, Me.RepositoryItemTextEdit3, Me.RepositoryItemPictureEdit1, Me.RepositoryItemImageEdit1, Me.RepositoryItemPictureEdit2, Me.RepositoryItemPictureEdit3, Me.RepositoryItemImageEdit2, Me.RepositoryItemTextEdit4})
         Me.RibbonControl.SelectedPage = Me.RibbonPage9
         Me.RibbonControl.ShowExpandCollapseButton = DevExpress.Utils.DefaultBoolean.[True]
-        Me.RibbonControl.ShowPageHeadersMode = DevExpress.XtraBars.Ribbon.ShowPageHeadersMode.Hide
+        Me.RibbonControl.ShowPageHeadersMode = DevExpress.XtraBars.Ribbon.ShowPageHeadersMode.Show
         Me.RibbonControl.ShowToolbarCustomizeItem = False
         Me.RibbonControl.Size = New System.Drawing.Size(993, 152)
         Me.RibbonControl.StatusBar = Me.RibbonStatusBar

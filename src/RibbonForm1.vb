@@ -72,4 +72,9 @@ Partial Public Class RibbonForm1
         MyBase.Dispose(disposing)
     End Sub
 
+    Private Sub RibbonForm1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' 加载过程和打开文件都在子线程上设置控件
+        Control.CheckForIllegalCrossThreadCalls = False
+    End Sub
+
 End Class

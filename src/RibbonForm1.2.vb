@@ -12,7 +12,7 @@ Partial Public Class RibbonForm1
 #End Region
 
 #Region "选项卡点击事件"
-    Private Sub 选项卡点击事件()
+    Private Sub 选项卡点击事件() Handles RibbonControl.Click
         Dim tongxin As Integer = 0
         RibbonPage9.Text = "QQ其他资源"
 

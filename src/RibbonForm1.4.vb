@@ -377,7 +377,7 @@ Partial Public Class RibbonForm1
     ''' These handlers follow the same pattern for the shared diary list. The list actually loaded
     ''' depends on panduan at the time the worker runs.
     ''' </summary>
-    Private Sub tyshang2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub tyshang2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tyshang.ItemClick
 
         tyxia.Enabled = False
         tyshang.Enabled = False
@@ -386,7 +386,7 @@ Partial Public Class RibbonForm1
         th.Start()
     End Sub
 
-    Private Sub tyxia2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub tyxia2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tyxia.ItemClick
 
         tyxia.Enabled = False
         tyshang.Enabled = False

@@ -302,7 +302,7 @@ Partial Public Class RibbonForm1
     ''' Like the yfan handler, this blanks WebBrowser2 after stopping it, then rebuilds the shared
     ''' paging buttons.
     ''' </summary>
-    Private Sub tyfan_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub tyfan_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tyfan.ItemClick
         WebBrowser2.Stop()
         WebBrowser2.Navigate("about:blank")
         WebBrowser2.Visible = False
@@ -316,7 +316,7 @@ Partial Public Class RibbonForm1
             tyshang.Enabled = True
 
         End If
-        If (yyeshu2 + 1 - yyeshu <= yyeshu2) Then
+        If (tyyeshu2 + 1 - tyyeshu >= tyyeshu2) Then
             tyxia.Enabled = False
 
         Else

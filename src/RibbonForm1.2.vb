@@ -375,7 +375,7 @@ Partial Public Class RibbonForm1
 #End Region
 
 #Region "WebBrowser1新窗口事件"
-    Private Sub WebBrowser1_NewWindow(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub WebBrowser1_NewWindow(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles WebBrowser1.NewWindow
         e.Cancel = True
         tz.Caption = "正在载入..."
         urlshuju = sender.StatusText.ToString

@@ -4,7 +4,7 @@ Partial Public Class RibbonForm1
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
     '拦截窗体弹出关闭
-    Private Sub WebBrowser2_NewWindow(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub WebBrowser2_NewWindow(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles WebBrowser2.NewWindow
         Dim match As Boolean
         ' NewWindow passes only a CancelEventArgs with no target URL, so the browser's status text
         ' (the link under the pointer) stands in for it. sender is typed Object, so StatusText is
@@ -152,7 +152,7 @@ Partial Public Class RibbonForm1
     ''' This tests the status text rather than e.Url. The "welvavex" block check sits inside the GIF
     ''' branch, so ordinary navigations are never counted or cancelled here.
     ''' </summary>
-    Private Sub WebBrowser2_Navigating(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs)
+    Private Sub WebBrowser2_Navigating(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles WebBrowser2.Navigating
         Dim match As Boolean
         match = Regex.IsMatch(sender.StatusText.ToString(), "[hH][tT][tT][pP]://[\s\S]+?.[sS][wW][fF]")
         If match = True Then
@@ -474,7 +474,7 @@ Partial Public Class RibbonForm1
         Timer2.Enabled = True
     End Sub
 
-    Private Sub BarButtonItem8_ItemClick_2(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub BarButtonItem8_ItemClick_2(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem8.ItemClick
         Shell("explorer.exe http://www.dralarex.org")
     End Sub
 End Class

@@ -1,0 +1,103 @@
+Imports System.Threading
+
+Public Class ListTests
+    <Fact>
+    Sub ClickingACategoryHeaderLoadsItsFirstPage()
+        Using form = Window.Open()
+            Window.ClickHeader(form, "Flash模块")
+            Assert.Equal("Flash模块内容加载完毕", form.tz.Caption)
+            Assert.StartsWith(form.tou.Text & "<li>", Window.Saved("Data.html"))
+            Assert.Contains("<a href=""http://www.qqjay.com/html/old7/item_1_1.html""", Window.Saved("Data.html"))
+            Assert.True(form.fxia.Enabled)
+            Assert.Equal("QQ其他资源", form.RibbonPage9.Text)
+            Assert.True(form.RibbonPageGroup9.Visible)
+            Window.Pump(Function() form.WebBrowser1.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub PagingStopsAtTheLastAndTheFirstPage()
+        Using form = Window.Open()
+            Window.ClickHeader(form, "大图模块")
+            Assert.False(form.dshang.Enabled)
+            For 页 As Integer = 2 To Site.页数
+                Window.Click(form, form.dxia)
+                Window.Pump(Function() form.tz.Caption = "第" & 页 & "页数据加载完毕")
+            Next
+            Assert.Equal("第3页", form.RibbonPageGroup2.Text)
+            Assert.Contains("old6/item_3_1.html", Window.Saved("Data.html"))
+            Assert.False(form.dxia.Enabled)
+            For 页 As Integer = Site.页数 - 1 To 1 Step -1
+                Window.Click(form, form.dshang)
+                Window.Pump(Function() form.tz.Caption = "第" & 页 & "页数据加载完毕")
+            Next
+            Assert.Equal("第1页", form.RibbonPageGroup2.Text)
+            Assert.False(form.dshang.Enabled)
+            Assert.True(form.dxia.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub EachOtherResourcesSectionKeepsItsOwnPlace()
+        Using form = Window.Open()
+            Window.ClickHeader(form, "官方新闻")
+            Window.Click(form, form.BarButtonItem3)
+            Assert.Equal("个性网名内容加载完毕", form.tz.Caption)
+            Assert.Equal("第1页", form.ty页数.Text)
+            Window.Click(form, form.tyxia)
+            Window.Pump(Function() form.tz.Caption = "第2页数据加载完毕")
+            Assert.Contains("rizhi/wm/item_2_1.html", Window.Saved("Data.html"))
+            Window.Click(form, form.BarButtonItem5)
+            Assert.Contains("rizhi/fz/item_1_1.html", Window.Saved("Data.html"))
+            Assert.Equal("第1页", form.ty页数.Text)
+            Window.Click(form, form.BarButtonItem3)
+            Assert.Equal("第2页", form.ty页数.Text)
+            Window.Click(form, form.tyshang)
+            Window.Pump(Function() form.tz.Caption = "第1页数据加载完毕")
+            Assert.Contains("rizhi/wm/item_1_1.html", Window.Saved("Data.html"))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub SkinsAreCutByTheirOwnMarkersAndHeader()
+        Using form = Window.Open()
+            Window.ClickHeader(form, "小窝皮肤")
+            Dim 数据 As String = Window.Saved("Data.html")
+            Assert.StartsWith(form.tou2.Text & "<li>", 数据)
+            Assert.Contains("old1/zdypf/item_1_4.html", 数据)
+            Assert.DoesNotContain("加入到IE收藏夹", 数据)
+            Assert.DoesNotContain("art-page-lanmu", 数据)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub AnEmptyAnswerIsRetried()
+        Using form = Window.Open()
+            Dim 看到的 As New HashSet(Of String)
+            Dim 看着 As Boolean = True
+            Dim 观察 As New Thread(Sub()
+                                     Do While 看着
+                                         SyncLock 看到的
+                                             看到的.Add(form.tz.Caption)
+                                         End SyncLock
+                                     Loop
+                                 End Sub)
+            观察.Start()
+            Site.EmptyAnswers = 2
+            Window.ClickHeader(form, "空间音乐")
+            看着 = False
+            观察.Join()
+            Assert.Contains("与服务器通信失败，正在尝试第2次重新通信", 看到的)
+            Assert.Equal("空间音乐内容加载完毕", form.tz.Caption)
+            Assert.Contains("old5/item_1_1.html", Window.Saved("Data.html"))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub HelpersCutTextAndReturnNothingOnFailure()
+        Assert.Equal("37", PYHelper.GetString("下一页AAA37.htm'>末页", "AAA", ".htm"))
+        Assert.Equal("", PYHelper.GetString("<li><span>a", "<li><span>", "</ul>"))
+        Assert.Equal("", PYHelper.GetString("a</ul>", "<li><span>", "</ul>"))
+        Assert.Equal("", PYHelper.LobDotCn("http://www.qqjay.com/html/no-such-list/", True))
+    End Sub
+End Class

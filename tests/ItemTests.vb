@@ -9,6 +9,7 @@ Public Class ItemTests
     End Function
 
     Private Sub OpenFirstItem(ByVal form As RibbonForm1)
+        Window.Pump(Function() form.WebBrowser1.Visible) '列表已经显示
         File.Delete(Path.Combine(Application.StartupPath, "LMdata.html"))
         Dim e As New CancelEventArgs
         Window.Raise(form, "WebBrowser1_NewWindow", FirstItem(), e)
@@ -48,7 +49,7 @@ Public Class ItemTests
         Using form = Window.Open()
             Window.ClickHeader(form, "透明Flash")
             Window.Click(form, form.txia)
-            Window.Pump(Function() form.tz.Caption = "第2页数据加载完毕")
+            Window.Pump(Function() form.tz.Caption = "第2页数据加载完毕" AndAlso form.txia.Enabled)
             OpenFirstItem(form)
             Assert.False(form.tshang.Enabled)
             Window.Click(form, form.tfan)

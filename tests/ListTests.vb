@@ -32,8 +32,8 @@ Public Class ListTests
                 Window.Pump(Function() form.tz.Caption = "第" & 页 & "页数据加载完毕")
             Next
             Assert.Equal("第1页", form.RibbonPageGroup2.Text)
+            Window.Pump(Function() form.dxia.Enabled)
             Assert.False(form.dshang.Enabled)
-            Assert.True(form.dxia.Enabled)
         End Using
     End Sub
 

@@ -48,8 +48,8 @@ Public Class ItemTests
     Sub ReturningAfterPagingRestoresThatListsButtons()
         Using form = Window.Open()
             Window.ClickHeader(form, "透明Flash")
-            Window.Click(form, form.txia)
-            Window.Pump(Function() form.tz.Caption = "第2页数据加载完毕" AndAlso form.txia.Enabled)
+            Window.PageTo(form, form.txia, 2)
+            Window.Pump(Function() form.txia.Enabled)
             OpenFirstItem(form)
             Assert.False(form.tshang.Enabled)
             Window.Click(form, form.tfan)
@@ -66,8 +66,7 @@ Public Class ItemTests
             Window.ClickHeader(form, "官方新闻")
             Window.Click(form, form.BarButtonItem4)
             For 页 As Integer = 2 To Site.页数
-                Window.Click(form, form.tyxia)
-                Window.Pump(Function() form.tz.Caption = "第" & 页 & "页数据加载完毕")
+                Window.PageTo(form, form.tyxia, 页)
             Next
             OpenFirstItem(form)
             Window.Click(form, form.tyfan)

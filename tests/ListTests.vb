@@ -21,15 +21,13 @@ Public Class ListTests
             Window.ClickHeader(form, "大图模块")
             Assert.False(form.dshang.Enabled)
             For 页 As Integer = 2 To Site.页数
-                Window.Click(form, form.dxia)
-                Window.Pump(Function() form.tz.Caption = "第" & 页 & "页数据加载完毕")
+                Window.PageTo(form, form.dxia, 页)
             Next
             Assert.Equal("第3页", form.RibbonPageGroup2.Text)
             Assert.Contains("old6/item_3_1.html", Window.Saved("Data.html"))
             Assert.False(form.dxia.Enabled)
             For 页 As Integer = Site.页数 - 1 To 1 Step -1
-                Window.Click(form, form.dshang)
-                Window.Pump(Function() form.tz.Caption = "第" & 页 & "页数据加载完毕")
+                Window.PageTo(form, form.dshang, 页)
             Next
             Assert.Equal("第1页", form.RibbonPageGroup2.Text)
             Window.Pump(Function() form.dxia.Enabled)
@@ -44,16 +42,14 @@ Public Class ListTests
             Window.Click(form, form.BarButtonItem3)
             Assert.Equal("个性网名内容加载完毕", form.tz.Caption)
             Assert.Equal("第1页", form.ty页数.Text)
-            Window.Click(form, form.tyxia)
-            Window.Pump(Function() form.tz.Caption = "第2页数据加载完毕")
+            Window.PageTo(form, form.tyxia, 2)
             Assert.Contains("rizhi/wm/item_2_1.html", Window.Saved("Data.html"))
             Window.Click(form, form.BarButtonItem5)
             Assert.Contains("rizhi/fz/item_1_1.html", Window.Saved("Data.html"))
             Assert.Equal("第1页", form.ty页数.Text)
             Window.Click(form, form.BarButtonItem3)
             Assert.Equal("第2页", form.ty页数.Text)
-            Window.Click(form, form.tyshang)
-            Window.Pump(Function() form.tz.Caption = "第1页数据加载完毕")
+            Window.PageTo(form, form.tyshang, 1)
             Assert.Contains("rizhi/wm/item_1_1.html", Window.Saved("Data.html"))
         End Using
     End Sub

@@ -56,6 +56,12 @@ Module Window
         button.PerformClick()
     End Sub
 
+    ''' <summary>点击翻页按钮，等到第 page 页加载完毕。</summary>
+    Sub PageTo(ByVal form As RibbonForm1, ByVal button As DevExpress.XtraBars.BarItem, ByVal page As Integer)
+        Click(form, button)
+        Pump(Function() form.tz.Caption = "第" & page & "页数据加载完毕")
+    End Sub
+
     Function Saved(ByVal name As String) As String
         Return File.ReadAllText(Path.Combine(Application.StartupPath, name))
     End Function

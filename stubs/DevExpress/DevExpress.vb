@@ -294,7 +294,11 @@ Namespace DevExpress.XtraBars.Ribbon
         Private _pending As Integer
         Protected Sub RequestBuild()
             If IsHandleCreated AndAlso Threading.Interlocked.Exchange(_pending, 1) = 0 Then
-                BeginInvoke(New MethodInvoker(AddressOf Rebuild))
+                Try
+                    BeginInvoke(New MethodInvoker(AddressOf Rebuild))
+                Catch ex As InvalidOperationException
+                    '窗体正在关闭，已经没有什么可显示的
+                End Try
             End If
         End Sub
         Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)

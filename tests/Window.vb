@@ -36,24 +36,24 @@ Module Window
         Return parent.Controls.Cast(Of Control).SelectMany(Function(c) If(TypeOf c Is Button, {CType(c, Button)}, Buttons(c)))
     End Function
 
-    ''' <summary>点击页头，如同用户。</summary>
-    Sub ClickHeader(ByVal form As RibbonForm1, ByVal text As String)
-        Dim header As Button = Nothing
-        Pump(Function()
-                 header = Buttons(form.RibbonControl).FirstOrDefault(Function(b) b.Text = text)
-                 Return header IsNot Nothing
-             End Function)
-        header.PerformClick()
-    End Sub
-
-    ''' <summary>等按钮显示为可用后点击它，如同用户。</summary>
-    Sub Click(ByVal form As RibbonForm1, ByVal item As DevExpress.XtraBars.BarItem)
+    ''' <summary>等到 parent 里显示出合意的按钮，再点击它，如同用户。</summary>
+    Private Sub ClickWhenShown(ByVal parent As Control, ByVal wanted As Func(Of Button, Boolean))
         Dim button As Button = Nothing
         Pump(Function()
-                 button = Buttons(form).FirstOrDefault(Function(b) b.Tag Is item AndAlso b.Enabled)
+                 button = Buttons(parent).FirstOrDefault(wanted)
                  Return button IsNot Nothing
              End Function)
         button.PerformClick()
+    End Sub
+
+    ''' <summary>点击页头。</summary>
+    Sub ClickHeader(ByVal form As RibbonForm1, ByVal text As String)
+        ClickWhenShown(form.RibbonControl, Function(b) b.Text = text)
+    End Sub
+
+    ''' <summary>等按钮显示为可用后点击它。</summary>
+    Sub Click(ByVal form As RibbonForm1, ByVal item As DevExpress.XtraBars.BarItem)
+        ClickWhenShown(form, Function(b) b.Tag Is item AndAlso b.Enabled)
     End Sub
 
     ''' <summary>点击翻页按钮，等到第 page 页加载完毕。</summary>

@@ -55,10 +55,10 @@ Public Module Site
             If 路径.StartsWith("/_empty/") Then
                 EmptyAnswers = CInt(路径.Substring(8))
                 正文 = "ok"
-            ElseIf Interlocked.Decrement(EmptyAnswers) >= 0 Then
+            ElseIf EmptyAnswers > 0 Then
+                EmptyAnswers -= 1
                 正文 = ""
             Else
-                Interlocked.Exchange(EmptyAnswers, 0)
                 正文 = 网页(路径)
                 If 正文 Is Nothing Then 状态 = "404 Not Found" : 正文 = "404"
             End If

@@ -226,72 +226,73 @@ Partial Public Class RibbonForm1
     End Sub
     Private Sub BarButtonItem3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem3.ItemClick
         If a <> "9" Then
-            panduan = "wm"   '新增
-            shuju = ""
-            WebBrowser1.Visible = False
-            返回全关()
-            WebBrowser2.Visible = False
-            tz.Caption = "正在加载个性网名内容..."
-            Dim chongshicishu As Integer
-            '提取连接
-            Do
-                shuju = LobDotCn("http://www.qqjay.com/html/rizhi/wm/", True)
-                If shuju = "" Then
-                    chongshicishu = chongshicishu + 1
-                    tz.Caption = "与服务器通信失败，正在尝试第" & chongshicishu & "次重新通信"
-                Else
-                    Exit Do
-                End If
-            Loop
+            SyncLock 加载锁
+                panduan = "wm"   '新增
+                shuju = ""
+                WebBrowser1.Visible = False
+                返回全关()
+                WebBrowser2.Visible = False
+                tz.Caption = "正在加载个性网名内容..."
+                Dim chongshicishu As Integer
+                '提取连接
+                Do
+                    shuju = LobDotCn("http://www.qqjay.com/html/rizhi/wm/", True)
+                    If shuju = "" Then
+                        chongshicishu = chongshicishu + 1
+                        tz.Caption = "与服务器通信失败，正在尝试第" & chongshicishu & "次重新通信"
+                    Else
+                        Exit Do
+                    End If
+                Loop Until chongshicishu > 最多重试次数
+                If shuju = "" Then tz.Caption = "内容加载失败，请稍后重试" : Exit Sub
 
-            ' tyyeshu is shared by the three sections and is read only while it is 0. The page
-            ' count taken from whichever section loads first is then kept for the others.
-            If tyyeshu = 0 Then
+                ' tyyeshu is shared by the three sections, so it takes the page count of the section
+                ' being loaded on every load.
                 '提取最大页数
                 shuju = Regex.Replace(shuju, "下一页[\s\S]+?list_\d*_", "AAA")
                 ' Replacing "下一页…list_N_" with "AAA" leaves the page number directly between "AAA"
                 ' and ".htm". For example, "下一页</a><a href='list_5_37.htm'>" becomes "AAA37.htm"
                 ' and yields 37.
                 tyyeshu = GetString(shuju, "AAA", ".htm")
-            End If
-            If (tongyong1 <> -11111) Then
-                tyyeshu2 = tongyong1
-                ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
-            Else
-                tyyeshu2 = tyyeshu
-                ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
-            End If
+                If (tongyong1 <> -11111) Then
+                    tyyeshu2 = tongyong1
+                    ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
+                Else
+                    tyyeshu2 = tyyeshu
+                    ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
+                End If
 
-            shuju = GetString(shuju, "<li><span>", "</ul>")
-            ' Data.html is opened from the local startup folder, so relative hrefs would resolve
-            ' against that folder. Prefixing the site root keeps the links pointing at the web
-            ' site, which assumes every href starts with "/".
-            shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
-            ' False overwrites the file. All three sections share Data.html, so each load replaces
-            ' the previous section's list. "<li>" is written ahead of the extracted fragment.
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
-            ' The file is opened on a separate thread, so the "loaded" caption below can appear
-            ' before the page is shown.
-            Dim t_open As New System.Threading.Thread(AddressOf 打开文件)
-            t_open.Start()
-            tz.Caption = "个性网名内容加载完毕"
-            ' a is set only after a successful load, so the skip check at the top only applies to
-            ' a section that has actually finished loading.
-            a = "9"
+                shuju = GetString(shuju, "<li><span>", "</ul>")
+                ' Data.html is opened from the local startup folder, so relative hrefs would resolve
+                ' against that folder. Prefixing the site root keeps the links pointing at the web
+                ' site, which assumes every href starts with "/".
+                shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
+                ' False overwrites the file. All three sections share Data.html, so each load replaces
+                ' the previous section's list. "<li>" is written ahead of the extracted fragment.
+                My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
+                ' The file is opened on a separate thread, so the "loaded" caption below can appear
+                ' before the page is shown.
+                Dim t_open As New System.Threading.Thread(AddressOf 打开文件)
+                t_open.Start()
+                tz.Caption = "个性网名内容加载完毕"
+                ' a is set only after a successful load, so the skip check at the top only applies to
+                ' a section that has actually finished loading.
+                a = "9"
 
-            If (tyyeshu2 + 1 - tyyeshu <= 1) Then
-                tyshang.Enabled = False
+                If (tyyeshu2 + 1 - tyyeshu <= 1) Then
+                    tyshang.Enabled = False
 
-            Else
-                tyshang.Enabled = True
+                Else
+                    tyshang.Enabled = True
 
-            End If
-            If (tyyeshu2 + 1 - tyyeshu >= tyyeshu2) Then
-                tyxia.Enabled = False
+                End If
+                If (tyyeshu2 + 1 - tyyeshu >= tyyeshu2) Then
+                    tyxia.Enabled = False
 
-            Else
-                tyxia.Enabled = True
-            End If
+                Else
+                    tyxia.Enabled = True
+                End If
+            End SyncLock
         End If
         ' This saves the current index for the nickname section even when the reload was skipped.
         ' tongyong2 and tongyong3 play the same role for groups and impressions.
@@ -327,114 +328,116 @@ Partial Public Class RibbonForm1
 
     Private Sub BarButtonItem4_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem4.ItemClick
         If a <> "11" Then
-            panduan = "yx"
-            shuju = ""
-            WebBrowser1.Visible = False
-            返回全关()
-            WebBrowser2.Visible = False
-            tz.Caption = "正在加载好友印象内容..."
-            Dim chongshicishu As Integer
-            '提取连接
-            Do
-                shuju = LobDotCn("http://www.qqjay.com/html/rizhi/yinxiang/", True)
-                If shuju = "" Then
-                    chongshicishu = chongshicishu + 1
-                    tz.Caption = "与服务器通信失败，正在尝试第" & chongshicishu & "次重新通信"
-                Else
-                    Exit Do
-                End If
-            Loop
-            If tyyeshu = 0 Then
+            SyncLock 加载锁
+                panduan = "yx"
+                shuju = ""
+                WebBrowser1.Visible = False
+                返回全关()
+                WebBrowser2.Visible = False
+                tz.Caption = "正在加载好友印象内容..."
+                Dim chongshicishu As Integer
+                '提取连接
+                Do
+                    shuju = LobDotCn("http://www.qqjay.com/html/rizhi/yinxiang/", True)
+                    If shuju = "" Then
+                        chongshicishu = chongshicishu + 1
+                        tz.Caption = "与服务器通信失败，正在尝试第" & chongshicishu & "次重新通信"
+                    Else
+                        Exit Do
+                    End If
+                Loop Until chongshicishu > 最多重试次数
+                If shuju = "" Then tz.Caption = "内容加载失败，请稍后重试" : Exit Sub
                 '提取最大页数
                 shuju = Regex.Replace(shuju, "下一页[\s\S]+?list_\d*_", "AAA")
                 tyyeshu = GetString(shuju, "AAA", ".htm")
-            End If
-            If (tongyong3 <> -11111) Then
-                tyyeshu2 = tongyong3
-                ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
-            Else
-                tyyeshu2 = tyyeshu
-                ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
-            End If
+                If (tongyong3 <> -11111) Then
+                    tyyeshu2 = tongyong3
+                    ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
+                Else
+                    tyyeshu2 = tyyeshu
+                    ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
+                End If
 
-            shuju = GetString(shuju, "<li><span>", "</ul>")
-            shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
-            Dim t_open As New System.Threading.Thread(AddressOf 打开文件)
-            t_open.Start()
-            tz.Caption = "好友印象内容加载完毕"
-            a = "11"
+                shuju = GetString(shuju, "<li><span>", "</ul>")
+                shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
+                My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
+                Dim t_open As New System.Threading.Thread(AddressOf 打开文件)
+                t_open.Start()
+                tz.Caption = "好友印象内容加载完毕"
+                a = "11"
 
-            If (tyyeshu2 + 1 - tyyeshu <= 1) Then
-                tyshang.Enabled = False
+                If (tyyeshu2 + 1 - tyyeshu <= 1) Then
+                    tyshang.Enabled = False
 
-            Else
-                tyshang.Enabled = True
+                Else
+                    tyshang.Enabled = True
 
-            End If
-            If (tyyeshu2 + 1 - tyyeshu >= tyyeshu2) Then
-                tyxia.Enabled = False
+                End If
+                If (tyyeshu2 + 1 - tyyeshu >= tyyeshu2) Then
+                    tyxia.Enabled = False
 
-            Else
-                tyxia.Enabled = True
-            End If
+                Else
+                    tyxia.Enabled = True
+                End If
+            End SyncLock
         End If
         tongyong3 = tyyeshu2
     End Sub
 
     Private Sub BarButtonItem5_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem5.ItemClick
         If a <> "10" Then
-            panduan = "fz"   '新增
-            shuju = ""
-            WebBrowser1.Visible = False
-            返回全关()
-            WebBrowser2.Visible = False
-            tz.Caption = "正在加载个性分组内容..."
-            Dim chongshicishu As Integer
-            '提取连接
-            Do
-                shuju = LobDotCn("http://www.qqjay.com/html/rizhi/fz/", True)
-                If shuju = "" Then
-                    chongshicishu = chongshicishu + 1
-                    tz.Caption = "与服务器通信失败，正在尝试第" & chongshicishu & "次重新通信"
-                Else
-                    Exit Do
-                End If
-            Loop
-            If tyyeshu = 0 Then
+            SyncLock 加载锁
+                panduan = "fz"   '新增
+                shuju = ""
+                WebBrowser1.Visible = False
+                返回全关()
+                WebBrowser2.Visible = False
+                tz.Caption = "正在加载个性分组内容..."
+                Dim chongshicishu As Integer
+                '提取连接
+                Do
+                    shuju = LobDotCn("http://www.qqjay.com/html/rizhi/fz/", True)
+                    If shuju = "" Then
+                        chongshicishu = chongshicishu + 1
+                        tz.Caption = "与服务器通信失败，正在尝试第" & chongshicishu & "次重新通信"
+                    Else
+                        Exit Do
+                    End If
+                Loop Until chongshicishu > 最多重试次数
+                If shuju = "" Then tz.Caption = "内容加载失败，请稍后重试" : Exit Sub
                 '提取最大页数
                 shuju = Regex.Replace(shuju, "下一页[\s\S]+?list_\d*_", "AAA")
                 tyyeshu = GetString(shuju, "AAA", ".htm")
-            End If
-            If (tongyong2 <> -11111) Then
-                tyyeshu2 = tongyong2
-                ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
-            Else
-                tyyeshu2 = tyyeshu
-                ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
-            End If
+                If (tongyong2 <> -11111) Then
+                    tyyeshu2 = tongyong2
+                    ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
+                Else
+                    tyyeshu2 = tyyeshu
+                    ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
+                End If
 
-            shuju = GetString(shuju, "<li><span>", "</ul>")
-            shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
-            Dim t_open As New System.Threading.Thread(AddressOf 打开文件)
-            t_open.Start()
-            tz.Caption = "个性分组内容加载完毕"
-            a = "10"
+                shuju = GetString(shuju, "<li><span>", "</ul>")
+                shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
+                My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
+                Dim t_open As New System.Threading.Thread(AddressOf 打开文件)
+                t_open.Start()
+                tz.Caption = "个性分组内容加载完毕"
+                a = "10"
 
-            If (tyyeshu2 + 1 - tyyeshu <= 1) Then
-                tyshang.Enabled = False
+                If (tyyeshu2 + 1 - tyyeshu <= 1) Then
+                    tyshang.Enabled = False
 
-            Else
-                tyshang.Enabled = True
+                Else
+                    tyshang.Enabled = True
 
-            End If
-            If (tyyeshu2 + 1 - tyyeshu >= tyyeshu2) Then
-                tyxia.Enabled = False
+                End If
+                If (tyyeshu2 + 1 - tyyeshu >= tyyeshu2) Then
+                    tyxia.Enabled = False
 
-            Else
-                tyxia.Enabled = True
-            End If
+                Else
+                    tyxia.Enabled = True
+                End If
+            End SyncLock
         End If
         tongyong2 = tyyeshu2
     End Sub

@@ -769,7 +769,7 @@ Partial Class RibbonForm1
         Me.tou2.Name = "tou2"
         Me.tou2.Size = New System.Drawing.Size(100, 22)
         Me.tou2.TabIndex = 31
-        Me.tou2.Text = "<link href=""elsario.css"" rel=""stylesheet"" type=""text/css"" />"
+        Me.tou2.Text = "<!-- saved from url=(0014)about:internet -->" & vbCrLf & "<link href=""elsario.css"" rel=""stylesheet"" type=""text/css"" />"
         Me.tou2.Visible = False
         '
         'TextBox4

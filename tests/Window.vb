@@ -12,6 +12,8 @@ End Class
 
 ''' <summary>像用户那样开启和点击 RibbonForm1，程序经内容网站替身上网。</summary>
 Module Window
+    ''' <summary>存下的网页开头的网络标记，浏览器按互联网区域而不是本机文件来对待它。</summary>
+    Public Const 网络区标记 As String = "<!-- saved from url=(0014)about:internet -->" & vbCrLf
     Private ReadOnly 站 As New Lazy(Of Integer)(Function() Site.Start(0))
 
     Function Open() As RibbonForm1

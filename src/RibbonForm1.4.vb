@@ -317,7 +317,7 @@ Partial Public Class RibbonForm1
         th.Start()
     End Sub
 
-    Private Sub BarButtonItem9_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ffxia.ItemClick
+    Private Sub ffxia_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ffxia.ItemClick
 
         ffxia.Enabled = False
         ffshang.Enabled = False
@@ -344,7 +344,7 @@ Partial Public Class RibbonForm1
         th.Start()
     End Sub
 
-    Private Sub BarButtonItem8_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles lshang.ItemClick
+    Private Sub lshang_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles lshang.ItemClick
 
         lxia.Enabled = False
         lshang.Enabled = False
@@ -355,7 +355,7 @@ Partial Public Class RibbonForm1
         th.Start()
     End Sub
 
-    Private Sub BarButtonItem9_ItemClick_1(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles lxia.ItemClick
+    Private Sub lxia_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles lxia.ItemClick
 
         lxia.Enabled = False
         lshang.Enabled = False
@@ -364,7 +364,7 @@ Partial Public Class RibbonForm1
         th.Start()
     End Sub
 
-    Private Sub zshang_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles yshang.ItemClick
+    Private Sub yshang_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles yshang.ItemClick
 
         yxia.Enabled = False
         yshang.Enabled = False
@@ -373,7 +373,7 @@ Partial Public Class RibbonForm1
         th.Start()
     End Sub
 
-    Private Sub zxia_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles yxia.ItemClick
+    Private Sub yxia_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles yxia.ItemClick
 
         yxia.Enabled = False
         yshang.Enabled = False
@@ -387,7 +387,7 @@ Partial Public Class RibbonForm1
     ''' These handlers follow the same pattern for the shared diary list. The list actually loaded
     ''' depends on panduan at the time the worker runs.
     ''' </summary>
-    Private Sub tyshang2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tyshang.ItemClick
+    Private Sub tyshang_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tyshang.ItemClick
 
         tyxia.Enabled = False
         tyshang.Enabled = False
@@ -396,7 +396,7 @@ Partial Public Class RibbonForm1
         th.Start()
     End Sub
 
-    Private Sub tyxia2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tyxia.ItemClick
+    Private Sub tyxia_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tyxia.ItemClick
 
         tyxia.Enabled = False
         tyshang.Enabled = False

@@ -192,7 +192,7 @@ Partial Public Class RibbonForm1
         End If
     End Sub
 
-    Private Sub BarButtonItem10_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles lfan.ItemClick
+    Private Sub lfan_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles lfan.ItemClick
         WebBrowser2.Stop()
         WebBrowser2.Visible = False
         WebBrowser1.Visible = True
@@ -207,7 +207,7 @@ Partial Public Class RibbonForm1
         End If
     End Sub
 
-    Private Sub zfan_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles yfan.ItemClick
+    Private Sub yfan_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles yfan.ItemClick
         WebBrowser2.Stop()
         ' Unlike most of the return handlers, this one also navigates the hidden browser to a
         ' blank page, so the previous detail page is dropped.
@@ -477,7 +477,7 @@ Partial Public Class RibbonForm1
         Timer2.Enabled = True
     End Sub
 
-    Private Sub BarButtonItem8_ItemClick_2(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem8.ItemClick
+    Private Sub BarButtonItem8_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem8.ItemClick
         Shell("explorer.exe http://www.dralarex.org")
     End Sub
 End Class

@@ -26,7 +26,7 @@ Partial Public Class RibbonForm1
         SyncLock 加载锁
 重试:
             Try
-                If RibbonControl.SelectedPage.Text = "Flash模块" AndAlso a <> "1" Then
+                If RibbonControl.SelectedPage.Text = "Flash模块" AndAlso 当前栏目 <> "1" Then
                     shuju = ""
 
                     WebBrowser1.Visible = False
@@ -61,11 +61,11 @@ Partial Public Class RibbonForm1
                     Dim th As New Threading.Thread(AddressOf 打开文件)
                     th.Start()
                     tz.Caption = "Flash模块内容加载完毕"
-                    a = "1"
+                    当前栏目 = "1"
                     If fyeshu2 + 1 - fyeshu >= fyeshu2 Then fxia.Enabled = False Else fxia.Enabled = True
                 End If
 
-                If RibbonControl.SelectedPage.Text = "大图模块" AndAlso a <> "2" Then
+                If RibbonControl.SelectedPage.Text = "大图模块" AndAlso 当前栏目 <> "2" Then
                     shuju = ""
 
                     WebBrowser1.Visible = False
@@ -98,11 +98,11 @@ Partial Public Class RibbonForm1
                     Dim th As New Threading.Thread(AddressOf 打开文件)
                     th.Start()
                     tz.Caption = "大图模块内容加载完毕"
-                    a = "2"
+                    当前栏目 = "2"
                     If dyeshu2 + 1 - dyeshu >= dyeshu2 Then dxia.Enabled = False Else dxia.Enabled = True
                 End If
 
-                If RibbonControl.SelectedPage.Text = "小窝皮肤" AndAlso a <> "3" Then
+                If RibbonControl.SelectedPage.Text = "小窝皮肤" AndAlso 当前栏目 <> "3" Then
                     shuju = ""
 
                     WebBrowser1.Visible = False
@@ -137,11 +137,11 @@ Partial Public Class RibbonForm1
                     Dim th As New Threading.Thread(AddressOf 打开文件)
                     th.Start()
                     tz.Caption = "小窝皮肤内容加载完毕"
-                    a = "3"
+                    当前栏目 = "3"
                     If xyeshu2 + 1 - xyeshu >= xyeshu2 Then xxia.Enabled = False Else xxia.Enabled = True
                 End If
 
-                If RibbonControl.SelectedPage.Text = "空间日志" AndAlso a <> "4" Then
+                If RibbonControl.SelectedPage.Text = "空间日志" AndAlso 当前栏目 <> "4" Then
                     shuju = ""
 
                     WebBrowser1.Visible = False
@@ -173,11 +173,11 @@ Partial Public Class RibbonForm1
                     Dim th As New Threading.Thread(AddressOf 打开文件)
                     th.Start()
                     tz.Caption = "空间日志内容加载完毕"
-                    a = "4"
+                    当前栏目 = "4"
                     If kyeshu2 + 1 - kyeshu >= kyeshu2 Then kxia.Enabled = False Else kxia.Enabled = True
                 End If
 
-                If RibbonControl.SelectedPage.Text = "非主流图片" AndAlso a <> "5" Then
+                If RibbonControl.SelectedPage.Text = "非主流图片" AndAlso 当前栏目 <> "5" Then
                     shuju = ""
 
                     WebBrowser1.Visible = False
@@ -210,11 +210,11 @@ Partial Public Class RibbonForm1
                     Dim th As New Threading.Thread(AddressOf 打开文件)
                     th.Start()
                     tz.Caption = "非主流图片内容加载完毕"
-                    a = "5"
+                    当前栏目 = "5"
                     If ffyeshu2 + 1 - ffyeshu >= ffyeshu2 Then ffxia.Enabled = False Else ffxia.Enabled = True
                 End If
 
-                If RibbonControl.SelectedPage.Text = "透明Flash" AndAlso a <> "6" Then
+                If RibbonControl.SelectedPage.Text = "透明Flash" AndAlso 当前栏目 <> "6" Then
                     shuju = ""
 
                     WebBrowser1.Visible = False
@@ -247,11 +247,11 @@ Partial Public Class RibbonForm1
                     Dim th As New Threading.Thread(AddressOf 打开文件)
                     th.Start()
                     tz.Caption = "透明FLASH内容加载完毕"
-                    a = "6"
+                    当前栏目 = "6"
                     If tyeshu2 + 1 - tyeshu >= tyeshu2 Then txia.Enabled = False Else txia.Enabled = True
                 End If
 
-                If RibbonControl.SelectedPage.Text = "留言代码" AndAlso a <> "7" Then
+                If RibbonControl.SelectedPage.Text = "留言代码" AndAlso 当前栏目 <> "7" Then
                     shuju = ""
 
                     WebBrowser1.Visible = False
@@ -284,11 +284,11 @@ Partial Public Class RibbonForm1
                     Dim th As New Threading.Thread(AddressOf 打开文件)
                     th.Start()
                     tz.Caption = "留言代码内容加载完毕"
-                    a = "7"
+                    当前栏目 = "7"
                     If lyeshu2 + 1 - lyeshu >= lyeshu2 Then lxia.Enabled = False Else lxia.Enabled = True
                 End If
 
-                If RibbonControl.SelectedPage.Text = "空间音乐" AndAlso a <> "8" Then
+                If RibbonControl.SelectedPage.Text = "空间音乐" AndAlso 当前栏目 <> "8" Then
                     shuju = ""
 
                     WebBrowser1.Visible = False
@@ -321,7 +321,7 @@ Partial Public Class RibbonForm1
                     Dim th As New Threading.Thread(AddressOf 打开文件)
                     th.Start()
                     tz.Caption = "空间音乐内容加载完毕"
-                    a = "8"
+                    当前栏目 = "8"
                     If yyeshu2 + 1 - yyeshu >= yyeshu2 Then yxia.Enabled = False Else yxia.Enabled = True
                 End If
             Catch ex As Exception

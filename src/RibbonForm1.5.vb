@@ -225,7 +225,7 @@ Partial Public Class RibbonForm1
         End If
     End Sub
     Private Sub BarButtonItem3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem3.ItemClick
-        If a <> "9" Then
+        If 当前栏目 <> "9" Then
             SyncLock 加载锁
                 panduan = "wm"   '新增
                 shuju = ""
@@ -275,9 +275,9 @@ Partial Public Class RibbonForm1
                 Dim t_open As New System.Threading.Thread(AddressOf 打开文件)
                 t_open.Start()
                 tz.Caption = "个性网名内容加载完毕"
-                ' a is set only after a successful load, so the skip check at the top only applies to
+                ' 当前栏目 is set only after a successful load, so the skip check at the top only applies to
                 ' a section that has actually finished loading.
-                a = "9"
+                当前栏目 = "9"
 
                 If (tyyeshu2 + 1 - tyyeshu <= 1) Then
                     tyshang.Enabled = False
@@ -327,7 +327,7 @@ Partial Public Class RibbonForm1
     End Sub
 
     Private Sub BarButtonItem4_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem4.ItemClick
-        If a <> "11" Then
+        If 当前栏目 <> "11" Then
             SyncLock 加载锁
                 panduan = "yx"
                 shuju = ""
@@ -364,7 +364,7 @@ Partial Public Class RibbonForm1
                 Dim t_open As New System.Threading.Thread(AddressOf 打开文件)
                 t_open.Start()
                 tz.Caption = "好友印象内容加载完毕"
-                a = "11"
+                当前栏目 = "11"
 
                 If (tyyeshu2 + 1 - tyyeshu <= 1) Then
                     tyshang.Enabled = False
@@ -385,7 +385,7 @@ Partial Public Class RibbonForm1
     End Sub
 
     Private Sub BarButtonItem5_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem5.ItemClick
-        If a <> "10" Then
+        If 当前栏目 <> "10" Then
             SyncLock 加载锁
                 panduan = "fz"   '新增
                 shuju = ""
@@ -422,7 +422,7 @@ Partial Public Class RibbonForm1
                 Dim t_open As New System.Threading.Thread(AddressOf 打开文件)
                 t_open.Start()
                 tz.Caption = "个性分组内容加载完毕"
-                a = "10"
+                当前栏目 = "10"
 
                 If (tyyeshu2 + 1 - tyyeshu <= 1) Then
                     tyshang.Enabled = False

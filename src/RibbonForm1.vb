@@ -5,9 +5,7 @@ Imports System.Windows.Forms
 Partial Public Class RibbonForm1
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    'Windows 窗体设计器所必需的
-
-    Dim a As String
+    Dim 当前栏目 As String
     ''' <summary>
     ''' In VB.NET the trailing "As Integer" types every name in this list, so all 23 fields are
     ''' Integer. Declared with Dim at class level, they are Private to this form.

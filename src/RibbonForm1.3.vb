@@ -36,7 +36,7 @@ Partial Public Class RibbonForm1
                 ' Order matters here. Longer phrases are removed before the shorter ones they contain:
                 ' "QQ空间模块" before "QQ空间", "QQ个性日志" before "个性日志", and ".../ubb/" before ".../ubb".
                 ' Swapping them would leave fragments behind.
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "<td height=""\d*"">[\s\S]+?QQ空间模块</a>", "")
+                shuju = Regex.Replace(shuju, "<td height=""\d*"">[\s\S]+?QQ空间模块</a>", "")
                 shuju = Replace(shuju, "-QQJAY空间站友情提供素材", "")
                 shuju = Replace(shuju, "QQ空间透明FLASH", "")
                 shuju = Replace(shuju, "QQ空间模块", "")
@@ -45,16 +45,16 @@ Partial Public Class RibbonForm1
                 shuju = Replace(shuju, "请点击下面图片预览整个图片效果,", "")
                 ' The lazy [\s\S]+? patterns span line breaks but stop at the nearest end marker, so
                 ' each one cuts only the first enclosing block.
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "尺寸大家可以随意调[\s\S]+?请点击这里", "")
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "点击查看更多[\s\S]+?谢谢！", "")
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "如果您还是新手[\s\S]+?</strong>", "")
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "alt=""[\s\S]+?""", "")
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "更多[\s\S]+?皮肤", "")
+                shuju = Regex.Replace(shuju, "尺寸大家可以随意调[\s\S]+?请点击这里", "")
+                shuju = Regex.Replace(shuju, "点击查看更多[\s\S]+?谢谢！", "")
+                shuju = Regex.Replace(shuju, "如果您还是新手[\s\S]+?</strong>", "")
+                shuju = Regex.Replace(shuju, "alt=""[\s\S]+?""", "")
+                shuju = Regex.Replace(shuju, "更多[\s\S]+?皮肤", "")
                 ' Two end markers cover the two endings of the closing notice. Whichever comes first
                 ' is replaced by the same credit line.
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "以上[\s\S]+?<br />", "以上模板采集自QQJAY,采集程序由<a href=""http://toolbox.example"" target=""_blank"">阿木</a>提供")
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "以上[\s\S]+?大家喜欢", "以上模板采集自QQJAY,采集程序由<a href=""http://toolbox.example"" target=""_blank"">阿木</a>提供")
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "本文日志内容是[\s\S]+?http://www.qqjay.com/html/kjrj/</a>", "")
+                shuju = Regex.Replace(shuju, "以上[\s\S]+?<br />", "以上模板采集自QQJAY,采集程序由<a href=""http://toolbox.example"" target=""_blank"">阿木</a>提供")
+                shuju = Regex.Replace(shuju, "以上[\s\S]+?大家喜欢", "以上模板采集自QQJAY,采集程序由<a href=""http://toolbox.example"" target=""_blank"">阿木</a>提供")
+                shuju = Regex.Replace(shuju, "本文日志内容是[\s\S]+?http://www.qqjay.com/html/kjrj/</a>", "")
                 shuju = Replace(shuju, "QQ个性日志", "")
                 shuju = Replace(shuju, "QQ伤感日志", "")
                 shuju = Replace(shuju, "个性日志", "")
@@ -68,18 +68,18 @@ Partial Public Class RibbonForm1
                 shuju = Replace(shuju, "www.qqjay.com/ubb/", "toolbox.example/qzone/qzone.html")
                 shuju = Replace(shuju, "www.qqjay.com/ubb", "点此进入QQ空间代码编辑器")
                 ' "benben", 笨笨 spelled out in pinyin, becomes "Amu" in any letter case.
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "[bB][eE][nN][bB][eE][nN]", "Amu")
+                shuju = Regex.Replace(shuju, "[bB][eE][nN][bB][eE][nN]", "Amu")
                 shuju = Replace(shuju, "笨笨", "Amu")
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "[qQ][qQ][jJ][aA][yY]提醒", "Amu提醒")
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "点这里查看[\s\S]+?</div>", "")
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "音乐地址失效的话[\s\S]+?</p>", "")
+                shuju = Regex.Replace(shuju, "[qQ][qQ][jJ][aA][yY]提醒", "Amu提醒")
+                shuju = Regex.Replace(shuju, "点这里查看[\s\S]+?</div>", "")
+                shuju = Regex.Replace(shuju, "音乐地址失效的话[\s\S]+?</p>", "")
                 ' Every alert text is replaced, not just the copy notice, because the pattern matches
                 ' any alert("...") call.
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "alert\(""[\s\S]+?""\)", "alert(""内容已经复制到剪贴板，请使用Ctrl+V粘贴！"")")
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "本文好友印象内容[\s\S]+?</strong></a>", "")
+                shuju = Regex.Replace(shuju, "alert\(""[\s\S]+?""\)", "alert(""内容已经复制到剪贴板，请使用Ctrl+V粘贴！"")")
+                shuju = Regex.Replace(shuju, "本文好友印象内容[\s\S]+?</strong></a>", "")
                 ' Only the opening anchor tag is removed. Its link text and closing </a> stay in the
                 ' page.
-                shuju = System.Text.RegularExpressions.Regex.Replace(shuju, "<a href=""http://www.qqjay.com[\s\S]+?>", "")
+                shuju = Regex.Replace(shuju, "<a href=""http://www.qqjay.com[\s\S]+?>", "")
                 shuju = Replace(shuju, "http://www.qqjay.com/html/rizhi/fz/", "")
                 shuju = Replace(shuju, "www.qqjay.com/html/kjrj", "toolbox.example")
                 shuju = Replace(shuju, "http://www.qqjay.com/html/old10/20070220/3090.html", "http://toolbox.example/tools/music/qzonemusic.html")
@@ -119,7 +119,7 @@ Partial Public Class RibbonForm1
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Data.html", tou.Text & "<li>" & shuju, False)
             ' The thread starts only after WriteAllText has returned, so it opens a complete file. The
             ' caption and button updates below do not wait for it.
-            Dim 线程 = New Thread(New ThreadStart(AddressOf 打开文件))
+            Dim 线程 = New Thread(AddressOf 打开文件)
             线程.Start()
             ' The group caption shows the site's list index, which runs opposite to the counter.
             RibbonPageGroup1.Text = "第" & (fyeshu2 + 1 - fyeshu).ToString & "页"
@@ -143,7 +143,7 @@ Partial Public Class RibbonForm1
             shuju = GetString(shuju, "<li><span>", "</ul>")
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Data.html", tou.Text & "<li>" & shuju, False)
-            Dim 线程 = New Thread(New ThreadStart(AddressOf 打开文件))
+            Dim 线程 = New Thread(AddressOf 打开文件)
             线程.Start()
             RibbonPageGroup1.Text = "第" & (fyeshu2 + 1 - fyeshu).ToString & "页"
             tz.Caption = "第" & (fyeshu2 + 1 - fyeshu).ToString & "页数据加载完毕"
@@ -166,7 +166,7 @@ Partial Public Class RibbonForm1
             shuju = GetString(shuju, "<li><span>", "</ul>")
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Data.html", tou.Text & "<li>" & shuju, False)
-            Dim 线程 = New Thread(New ThreadStart(AddressOf 打开文件))
+            Dim 线程 = New Thread(AddressOf 打开文件)
             线程.Start()
             RibbonPageGroup2.Text = "第" & (dyeshu2 + 1 - dyeshu).ToString & "页"
             tz.Caption = "第" & (dyeshu2 + 1 - dyeshu).ToString & "页数据加载完毕"
@@ -186,7 +186,7 @@ Partial Public Class RibbonForm1
             shuju = GetString(shuju, "<li><span>", "</ul>")
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Data.html", tou.Text & "<li>" & shuju, False)
-            Dim 线程 = New Thread(New ThreadStart(AddressOf 打开文件))
+            Dim 线程 = New Thread(AddressOf 打开文件)
             线程.Start()
             RibbonPageGroup2.Text = "第" & (dyeshu2 + 1 - dyeshu).ToString & "页"
             tz.Caption = "第" & (dyeshu2 + 1 - dyeshu).ToString & "页数据加载完毕"
@@ -209,7 +209,7 @@ Partial Public Class RibbonForm1
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
             ' The header from tou2 differs from the tou header used by the other list categories.
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Data.html", tou2.Text & "<li>" & shuju, False)
-            Dim 线程 = New Thread(New ThreadStart(AddressOf 打开文件))
+            Dim 线程 = New Thread(AddressOf 打开文件)
             线程.Start()
             RibbonPageGroup3.Text = "第" & (xyeshu2 + 1 - xyeshu).ToString & "页"
             tz.Caption = "第" & (xyeshu2 + 1 - xyeshu).ToString & "页数据加载完毕"
@@ -229,7 +229,7 @@ Partial Public Class RibbonForm1
             shuju = GetString(shuju, "加入到IE收藏夹", "<div class=""art-page-lanmu"">")
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Data.html", tou2.Text & "<li>" & shuju, False)
-            Dim 线程 = New Thread(New ThreadStart(AddressOf 打开文件))
+            Dim 线程 = New Thread(AddressOf 打开文件)
             线程.Start()
             RibbonPageGroup3.Text = "第" & (xyeshu2 + 1 - xyeshu).ToString & "页"
             tz.Caption = "第" & (xyeshu2 + 1 - xyeshu).ToString & "页数据加载完毕"
@@ -249,7 +249,7 @@ Partial Public Class RibbonForm1
             shuju = GetString(shuju, "<li><span>", "</ul>")
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Data.html", tou.Text & "<li>" & shuju, False)
-            Dim 线程 = New Thread(New ThreadStart(AddressOf 打开文件))
+            Dim 线程 = New Thread(AddressOf 打开文件)
             线程.Start()
             RibbonPageGroup4.Text = "第" & (kyeshu2 + 1 - kyeshu).ToString & "页"
             tz.Caption = "第" & (kyeshu2 + 1 - kyeshu).ToString & "页数据加载完毕"
@@ -269,7 +269,7 @@ Partial Public Class RibbonForm1
             shuju = GetString(shuju, "<li><span>", "</ul>")
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Data.html", tou.Text & "<li>" & shuju, False)
-            Dim 线程 = New Thread(New ThreadStart(AddressOf 打开文件))
+            Dim 线程 = New Thread(AddressOf 打开文件)
             线程.Start()
             RibbonPageGroup4.Text = "第" & (kyeshu2 + 1 - kyeshu).ToString & "页"
             tz.Caption = "第" & (kyeshu2 + 1 - kyeshu).ToString & "页数据加载完毕"
@@ -289,7 +289,7 @@ Partial Public Class RibbonForm1
             shuju = GetString(shuju, "<li><span>", "</ul>")
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Data.html", tou.Text & "<li>" & shuju, False)
-            Dim 线程 = New Thread(New ThreadStart(AddressOf 打开文件))
+            Dim 线程 = New Thread(AddressOf 打开文件)
             线程.Start()
             RibbonPageGroup5.Text = "第" & (ffyeshu2 + 1 - ffyeshu).ToString & "页"
             tz.Caption = "第" & (ffyeshu2 + 1 - ffyeshu).ToString & "页数据加载完毕"
@@ -309,7 +309,7 @@ Partial Public Class RibbonForm1
             shuju = GetString(shuju, "<li><span>", "</ul>")
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Data.html", tou.Text & "<li>" & shuju, False)
-            Dim 线程 = New Thread(New ThreadStart(AddressOf 打开文件))
+            Dim 线程 = New Thread(AddressOf 打开文件)
             线程.Start()
             RibbonPageGroup5.Text = "第" & (ffyeshu2 + 1 - ffyeshu).ToString & "页"
             tz.Caption = "第" & (ffyeshu2 + 1 - ffyeshu).ToString & "页数据加载完毕"
@@ -329,7 +329,7 @@ Partial Public Class RibbonForm1
             shuju = GetString(shuju, "<li><span>", "</ul>")
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Data.html", tou.Text & "<li>" & shuju, False)
-            Dim 线程 = New Thread(New ThreadStart(AddressOf 打开文件))
+            Dim 线程 = New Thread(AddressOf 打开文件)
             线程.Start()
             RibbonPageGroup6.Text = "第" & (tyeshu2 + 1 - tyeshu).ToString & "页"
             tz.Caption = "第" & (tyeshu2 + 1 - tyeshu).ToString & "页数据加载完毕"
@@ -349,7 +349,7 @@ Partial Public Class RibbonForm1
             shuju = GetString(shuju, "<li><span>", "</ul>")
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Data.html", tou.Text & "<li>" & shuju, False)
-            Dim 线程 = New Thread(New ThreadStart(AddressOf 打开文件))
+            Dim 线程 = New Thread(AddressOf 打开文件)
             线程.Start()
             RibbonPageGroup6.Text = "第" & (tyeshu2 + 1 - tyeshu).ToString & "页"
             tz.Caption = "第" & (tyeshu2 + 1 - tyeshu).ToString & "页数据加载完毕"
@@ -369,7 +369,7 @@ Partial Public Class RibbonForm1
             shuju = GetString(shuju, "<li><span>", "</ul>")
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\Data.html", tou.Text & "<li>" & shuju, False)
-            Dim 线程 = New Thread(New ThreadStart(AddressOf 打开文件))
+            Dim 线程 = New Thread(AddressOf 打开文件)
             线程.Start()
             RibbonPageGroup7.Text = "第" & (lyeshu2 + 1 - lyeshu).ToString & "页"
             tz.Caption = "第" & (lyeshu2 + 1 - lyeshu).ToString & "页数据加载完毕"

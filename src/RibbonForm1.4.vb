@@ -19,10 +19,10 @@ Partial Public Class RibbonForm1
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
             ' Data.html is overwritten on every page load because append is False, so only the latest
             ' page is kept. tou.Text is written ahead of the list as its header.
-            My.Computer.FileSystem.WriteAllText((Application.StartupPath + "\Data.html"), tou.Text + "<li>" + shuju, False)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
             ' The file is opened on its own thread and not waited for, so the "loaded" caption below
             ' can show before the browser has the new page.
-            Dim thread1 As System.Threading.Thread = New System.Threading.Thread(AddressOf 打开文件)
+            Dim thread1 As New Thread(AddressOf 打开文件)
             thread1.Start()
             RibbonPageGroup7.Text = "第" + (lyeshu2 + 1 - lyeshu).ToString + "页"
             tz.Caption = "第" + (lyeshu2 + 1 - lyeshu).ToString + "页数据加载完毕"
@@ -52,8 +52,8 @@ Partial Public Class RibbonForm1
             shuju = LobDotCn("http://www.qqjay.com/html/old5/list_5_" + (yyeshu2 + 1 - yyeshu).ToString + ".html", True)
             shuju = GetString(shuju, "<li><span>", "</ul>")
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
-            My.Computer.FileSystem.WriteAllText((Application.StartupPath + "\Data.html"), tou.Text + "<li>" + shuju, False)
-            Dim thread1 As System.Threading.Thread = New System.Threading.Thread(AddressOf 打开文件)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
+            Dim thread1 As New Thread(AddressOf 打开文件)
             thread1.Start()
             RibbonPageGroup8.Text = "第" + (yyeshu2 + 1 - yyeshu).ToString + "页"
             tz.Caption = "第" + (yyeshu2 + 1 - yyeshu).ToString + "页数据加载完毕"
@@ -81,8 +81,8 @@ Partial Public Class RibbonForm1
             shuju = LobDotCn("http://www.qqjay.com/html/old5/list_5_" + (yyeshu2 + 1 - yyeshu).ToString + ".html", True)
             shuju = GetString(shuju, "<li><span>", "</ul>")
             shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
-            My.Computer.FileSystem.WriteAllText((Application.StartupPath + "\Data.html"), tou.Text + "<li>" + shuju, False)
-            Dim thread1 As System.Threading.Thread = New System.Threading.Thread(AddressOf 打开文件)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
+            Dim thread1 As New Thread(AddressOf 打开文件)
             thread1.Start()
             RibbonPageGroup8.Text = "第" + (yyeshu2 + 1 - yyeshu).ToString + "页"
             tz.Caption = "第" + (yyeshu2 + 1 - yyeshu).ToString + "页数据加载完毕"
@@ -110,8 +110,8 @@ Partial Public Class RibbonForm1
                 shuju = LobDotCn("http://www.qqjay.com/html/rizhi/wm/list_47_" + (tyyeshu2 + 1 - tyyeshu).ToString + ".html", True)
                 shuju = GetString(shuju, "<li><span>", "</ul>")
                 shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
-                My.Computer.FileSystem.WriteAllText((Application.StartupPath + "\Data.html"), tou.Text + "<li>" + shuju, False)
-                Dim thread1 As System.Threading.Thread = New System.Threading.Thread(AddressOf 打开文件)
+                My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
+                Dim thread1 As New Thread(AddressOf 打开文件)
                 thread1.Start()
                 ty页数.Text = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页"
                 tz.Caption = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页数据加载完毕"
@@ -129,8 +129,8 @@ Partial Public Class RibbonForm1
                 shuju = LobDotCn("http://www.qqjay.com/html/rizhi/fz/list_49_" + (tyyeshu2 + 1 - tyyeshu).ToString + ".html", True)
                 shuju = GetString(shuju, "<li><span>", "</ul>")
                 shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
-                My.Computer.FileSystem.WriteAllText((Application.StartupPath + "\Data.html"), tou.Text + "<li>" + shuju, False)
-                Dim thread1 As System.Threading.Thread = New System.Threading.Thread(AddressOf 打开文件)
+                My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
+                Dim thread1 As New Thread(AddressOf 打开文件)
                 thread1.Start()
                 ty页数.Text = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页"
                 tz.Caption = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页数据加载完毕"
@@ -147,8 +147,8 @@ Partial Public Class RibbonForm1
                 shuju = LobDotCn("http://www.qqjay.com/html/rizhi/yinxiang/list_58_" + (tyyeshu2 + 1 - tyyeshu).ToString + ".html", True)
                 shuju = GetString(shuju, "<li><span>", "</ul>")
                 shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
-                My.Computer.FileSystem.WriteAllText((Application.StartupPath + "\Data.html"), tou.Text + "<li>" + shuju, False)
-                Dim thread1 As System.Threading.Thread = New System.Threading.Thread(AddressOf 打开文件)
+                My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
+                Dim thread1 As New Thread(AddressOf 打开文件)
                 thread1.Start()
                 ty页数.Text = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页"
                 tz.Caption = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页数据加载完毕"
@@ -174,8 +174,8 @@ Partial Public Class RibbonForm1
                 shuju = LobDotCn("http://www.qqjay.com/html/rizhi/wm/list_47_" + (tyyeshu2 + 1 - tyyeshu).ToString + ".html", True)
                 shuju = GetString(shuju, "<li><span>", "</ul>")
                 shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
-                My.Computer.FileSystem.WriteAllText((Application.StartupPath + "\Data.html"), tou.Text + "<li>" + shuju, False)
-                Dim thread1 As System.Threading.Thread = New System.Threading.Thread(AddressOf 打开文件)
+                My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
+                Dim thread1 As New Thread(AddressOf 打开文件)
                 thread1.Start()
                 ty页数.Text = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页"
                 tz.Caption = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页数据加载完毕"
@@ -195,8 +195,8 @@ Partial Public Class RibbonForm1
                 shuju = LobDotCn("http://www.qqjay.com/html/rizhi/fz/list_49_" + (tyyeshu2 + 1 - tyyeshu).ToString + ".html", True)
                 shuju = GetString(shuju, "<li><span>", "</ul>")
                 shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
-                My.Computer.FileSystem.WriteAllText((Application.StartupPath + "\Data.html"), tou.Text + "<li>" + shuju, False)
-                Dim thread1 As System.Threading.Thread = New System.Threading.Thread(AddressOf 打开文件)
+                My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
+                Dim thread1 As New Thread(AddressOf 打开文件)
                 thread1.Start()
                 ty页数.Text = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页"
                 tz.Caption = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页数据加载完毕"
@@ -214,8 +214,8 @@ Partial Public Class RibbonForm1
                 shuju = LobDotCn("http://www.qqjay.com/html/rizhi/yinxiang/list_58_" + (tyyeshu2 + 1 - tyyeshu).ToString + ".html", True)
                 shuju = GetString(shuju, "<li><span>", "</ul>")
                 shuju = Replace(shuju, "href=""", "href=""http://www.qqjay.com")
-                My.Computer.FileSystem.WriteAllText((Application.StartupPath + "\Data.html"), tou.Text + "<li>" + shuju, False)
-                Dim thread1 As System.Threading.Thread = New System.Threading.Thread(AddressOf 打开文件)
+                My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\Data.html", tou.Text + "<li>" + shuju, False)
+                Dim thread1 As New Thread(AddressOf 打开文件)
                 thread1.Start()
                 ty页数.Text = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页"
                 tz.Caption = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页数据加载完毕"

@@ -256,10 +256,10 @@ Partial Public Class RibbonForm1
                 tyyeshu = GetString(shuju, "AAA", ".htm")
                 If (tongyong1 <> -11111) Then
                     tyyeshu2 = tongyong1
-                    ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
+                    ty页数.Text = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页"
                 Else
                     tyyeshu2 = tyyeshu
-                    ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
+                    ty页数.Text = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页"
                 End If
 
                 shuju = GetString(shuju, "<li><span>", "</ul>")
@@ -352,10 +352,10 @@ Partial Public Class RibbonForm1
                 tyyeshu = GetString(shuju, "AAA", ".htm")
                 If (tongyong3 <> -11111) Then
                     tyyeshu2 = tongyong3
-                    ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
+                    ty页数.Text = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页"
                 Else
                     tyyeshu2 = tyyeshu
-                    ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
+                    ty页数.Text = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页"
                 End If
 
                 shuju = GetString(shuju, "<li><span>", "</ul>")
@@ -410,10 +410,10 @@ Partial Public Class RibbonForm1
                 tyyeshu = GetString(shuju, "AAA", ".htm")
                 If (tongyong2 <> -11111) Then
                     tyyeshu2 = tongyong2
-                    ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
+                    ty页数.Text = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页"
                 Else
                     tyyeshu2 = tyyeshu
-                    ty页数.Text = ("第" + ((tyyeshu2 + 1 - tyyeshu).ToString + "页"))
+                    ty页数.Text = "第" + (tyyeshu2 + 1 - tyyeshu).ToString + "页"
                 End If
 
                 shuju = GetString(shuju, "<li><span>", "</ul>")

@@ -61,9 +61,8 @@ Partial Public Class RibbonForm1
         WebBrowser2.Visible = False
         WebBrowser1.Visible = True
         ffan.Enabled = False
-        ' The shown page number is yeshu2 + 1 - yeshu. yeshu holds the page count and yeshu2 the
-        ' current list index, so yeshu2 = yeshu is page 1, and with yeshu = 50, yeshu2 = 48 is
-        ' page 3.
+        ' The shown page number is yeshu2 + 1 - yeshu. yeshu2 holds the page count and yeshu counts
+        ' down from it, so yeshu = yeshu2 is page 1, and with yeshu2 = 50, yeshu = 48 is page 3.
         If (fyeshu2 + 1 - fyeshu) > 1 Then
             fshang.Enabled = True
         End If
@@ -227,7 +226,7 @@ Partial Public Class RibbonForm1
     Private Sub BarButtonItem3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem3.ItemClick
         If 当前栏目 <> "9" Then
             SyncLock 加载锁
-                panduan = "wm"   '新增
+                panduan = "wm"
                 shuju = ""
                 WebBrowser1.Visible = False
                 返回全关()
@@ -387,7 +386,7 @@ Partial Public Class RibbonForm1
     Private Sub BarButtonItem5_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem5.ItemClick
         If 当前栏目 <> "10" Then
             SyncLock 加载锁
-                panduan = "fz"   '新增
+                panduan = "fz"
                 shuju = ""
                 WebBrowser1.Visible = False
                 返回全关()

@@ -6,22 +6,11 @@ Partial Public Class RibbonForm1
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
     Dim 当前栏目 As String
-    ''' <summary>
-    ''' In VB.NET the trailing "As Integer" types every name in this list, so all 23 fields are
-    ''' Integer. Declared with Dim at class level, they are Private to this form.
-    ''' </summary>
     Dim fyeshu, fyeshu2, dyeshu, dyeshu2, xyeshu, xyeshu2, kyeshu, kyeshu2, ffyeshu, ffyeshu2, lyeshu, lyeshu2, tyeshu, tyeshu2, yyeshu, yyeshu2, tyyeshu, tyyeshu2, lj, touming, tongyong1, tongyong2, tongyong3 As Integer
     Dim panduan As String
-    ''' <summary>
-    ''' shuju, urlshuju and xiaoc are all String, because the final "As String" applies to the whole
-    ''' list. Each one is Nothing until it is assigned.
-    ''' </summary>
     Dim shuju, urlshuju, xiaoc As String
     Sub New()
 
-        ' Integer fields already default to 0, so these lines only make the starting values
-        ' explicit. Removing them would not change behaviour, but a non-zero start must still be
-        ' set here, ahead of InitializeComponent.
         fyeshu = 0
         fyeshu2 = 0
         dyeshu = 0
@@ -48,9 +37,6 @@ Partial Public Class RibbonForm1
         ' confused with a zero that was set later.
         tongyong1 = -11111
         tongyong2 = -11111
-        ' All of these values are assigned before InitializeComponent. Any WithEvents handler that
-        ' fires while the designer sets control properties therefore already sees these starting
-        ' values, not the Integer default.
         tongyong3 = -11111
 
         ' 此调用是 Windows 窗体设计器所必需的。
@@ -60,13 +46,9 @@ Partial Public Class RibbonForm1
     'Form 重写 Dispose，以清理组件列表。
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' components stays Nothing when the designer created nothing that needs it, so the check
-        ' avoids a NullReferenceException. When disposing is False, which is the finalizer path,
-        ' managed components are left alone.
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        ' This call runs on both paths, so the ribbon form always releases its own resources.
         MyBase.Dispose(disposing)
     End Sub
 

@@ -1,4 +1,0 @@
-Partial Class RibbonForm1
-    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
-
-End Class
